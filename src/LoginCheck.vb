@@ -107,13 +107,13 @@ Public Class LoginCheck
                 ErrorCnt = ErrorCnt + 1
                 If ErrorCnt >= CommonConst.ErrorMax Then
                     RetCd = -1
-                    Me.Hide()
+                    Me.Close()
                 End If
                 Exit Sub
             End If
 
             RetCd = 1
-            Me.Hide()
+            Me.Close()
 
         Catch ex As Exception
             MessageBox.Show("プログラムエラー" & vbCrLf & ex.Message, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -126,7 +126,7 @@ Public Class LoginCheck
     Private Sub btnCansel_Click(sender As Object, e As EventArgs) Handles btnCansel.Click
 
         RetCd = 0
-        Me.Hide()
+        Me.Close()
 
     End Sub
 

@@ -1,22 +1,11 @@
 Imports System.IO
 
 Public Class ConnectTests
-    ' Drives S: and T: set to two folders of this machine
-    Private Shared Function TwoDrives() As User
-        Dim user As New User()
-        user.Configure(Sub(c)
-                           c.Path1 = user.Share("share1")
-                           c.Drive2 = "T:\"
-                           c.Path2 = user.Share("share2")
-                       End Sub)
-        Return user
-    End Function
-
     <Fact>
     Public Sub ConnectMapsEachDriveAndDisconnectUnmapsThem()
-        Dim user = TwoDrives()
+        Dim user = Session.WithTwoDrives()
 
-        user.Choose("接続", User.Enter("user"))
+        user.Choose("接続", Session.Enter("user"))
         Assert.Equal("サーバー接続中", user.Status)
         Assert.Equal({"S:\/share1.txt", "T:\/share2.txt"}, Directory.GetFiles(user.Folder, "*.txt", SearchOption.AllDirectories).Select(Function(f) f.Substring(user.Folder.Length + 1)).OrderBy(Function(f) f))
 
@@ -29,10 +18,10 @@ Public Class ConnectTests
 
     <Fact>
     Public Sub MissingFolderIsNamedAndLeavesPartConnected()
-        Dim user = TwoDrives()
+        Dim user = Session.WithTwoDrives()
         Directory.Delete(user.Folder & "-shares/share2", True)
 
-        user.Choose("接続", User.Enter("password"), User.OK)
+        user.Choose("接続", Session.Enter("password"), Session.OK)
 
         Assert.StartsWith("T: が、ネットワークドライブ接続できませんでした。", user.Messages.Single())
         Assert.Equal("一部未接続あり", user.Status)
@@ -40,10 +29,10 @@ Public Class ConnectTests
 
     <Fact>
     Public Sub ConnectWhenConnectedAndDisconnectWhenNotAskNothing()
-        Dim user = TwoDrives()
-        user.Choose("切断", User.OK)
-        user.Choose("接続", User.Enter("user"))
-        user.Choose("接続", User.OK)
+        Dim user = Session.WithTwoDrives()
+        user.Choose("切断", Session.OK)
+        user.Choose("接続", Session.Enter("user"))
+        user.Choose("接続", Session.OK)
 
         Assert.Equal({"既に接続は解除されています。", "既に接続されています。"}, user.Messages)
         user.Choose("切断")
@@ -51,10 +40,10 @@ Public Class ConnectTests
 
     <Fact>
     Public Sub ExpiredTrialRefusesToConnect()
-        Dim user As New User()
+        Dim user As New Session()
         user.Configure(Sub(c) c.Serial = "01200312") ' the trial serial that ended on 2020/01/31
 
-        user.Choose("接続", User.OK)
+        user.Choose("接続", Session.OK)
 
         Assert.Equal("ライセンスを入力してください。", user.Messages.Single())
     End Sub

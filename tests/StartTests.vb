@@ -3,7 +3,7 @@ Imports System.IO
 Public Class StartTests
     <Fact>
     Public Sub FirstStartWritesDefaultSettingsAndShowsNotConnected()
-        Dim user As New User()
+        Dim user As New Session()
 
         Dim c = user.Connection()
         Assert.Equal("S:\", c.Drive1)
@@ -13,19 +13,15 @@ Public Class StartTests
         Dim lastDay = New Date(nextMonth.Year, nextMonth.Month, Date.DaysInMonth(nextMonth.Year, nextMonth.Month))
         Assert.Equal(lastDay.ToString("yyyy/MM/dd"), CommonFunc.SerialLimitGet(c.Serial))
         Assert.Equal("接続されていません", user.Status)
-        Assert.True(LicenceItem(user).Available)
+        Assert.True(user.MenuItem("ライセンス入力").Available)
     End Sub
 
     <Fact>
     Public Sub RegisteredLicenceHidesLicenceEntry()
-        Dim user As New User()
+        Dim user As New Session()
         user.Configure(Sub(c) c.Serial &= "*")
 
         Assert.Equal(9, user.Connection().Serial.Length)
-        Assert.False(LicenceItem(user).Available)
+        Assert.False(user.MenuItem("ライセンス入力").Available)
     End Sub
-
-    Private Shared Function LicenceItem(user As User) As ToolStripItem
-        Return user.Window.ContextMenuStrip.Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = "ライセンス入力")
-    End Function
 End Class

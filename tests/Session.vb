@@ -1,15 +1,18 @@
 Imports System.IO
 Imports System.Reflection
+Imports System.Runtime.ExceptionServices
 Imports System.Xml.Serialization
 
 ' Uses the program as a user does: the main window started in its own working folder,
 ' its right-click menu, and each dialog that opens answered in turn.
-Public Class User
+Public Class Session
     Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
     Public Window As TELVOLIX
     Public ReadOnly Messages As New List(Of String)
     Private ReadOnly Answers As New Queue(Of Action(Of Form))
     Private Unanswered As String
+    Private Answering As Boolean
+    Private Failure As Exception
 
     ' A fresh working folder and the first start.
     Public Sub New()
@@ -56,10 +59,24 @@ Public Class User
         End Get
     End Property
 
+    ' Drives S: and T: set to two folders of this machine
+    Public Shared Function WithTwoDrives() As Session
+        Dim user As New Session()
+        user.Configure(Sub(c)
+                           c.Path1 = user.Share("share1")
+                           c.Drive2 = "T:\"
+                           c.Path2 = user.Share("share2")
+                       End Sub)
+        Return user
+    End Function
+
+    Public Function MenuItem(text As String) As ToolStripItem
+        Return Window.ContextMenuStrip.Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = text)
+    End Function
+
     ' Clicks the item of the window's right-click menu that shows this text.
     Public Sub Choose(item As String, ParamArray dialogs() As Action(Of Form))
-        Dim menuItem = Window.ContextMenuStrip.Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = item)
-        Answer(Sub() menuItem.PerformClick(), dialogs)
+        Answer(Sub() MenuItem(item).PerformClick(), dialogs)
     End Sub
 
     ' Runs the action, answering each dialog it opens with the next of dialogs; fails on one too many or too few.
@@ -68,18 +85,22 @@ Public Class User
             Answers.Enqueue(d)
         Next
         Unanswered = Nothing
+        Failure = Nothing
         Using timer As New Timer With {.Interval = 20}
             AddHandler timer.Tick, AddressOf AnswerTopDialog
             timer.Start()
             action()
+            Application.DoEvents()
         End Using
+        If Failure IsNot Nothing Then ExceptionDispatchInfo.Capture(Failure).Throw()
         Assert.Null(Unanswered)
         Assert.Empty(Answers)
     End Sub
 
+    ' An answer runs after the tick that found its dialog, so that a dialog it opens is answered too.
     Private Sub AnswerTopDialog(sender As Object, e As EventArgs)
-        Dim dialog = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible AndAlso f IsNot Window)
-        If dialog Is Nothing Then Exit Sub
+        Dim dialog = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible AndAlso TypeOf f IsNot TELVOLIX)
+        If dialog Is Nothing OrElse Answering Then Exit Sub
         If dialog.GetType().Name = "MessageBoxForm" Then
             Messages.Add(CStr(dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)))
         End If
@@ -88,7 +109,16 @@ Public Class User
             dialog.DialogResult = DialogResult.Cancel
             dialog.Hide()
         Else
-            Answers.Dequeue()(dialog)
+            Dim answer = Answers.Dequeue()
+            Answering = True
+            dialog.BeginInvoke(Sub()
+                                   Answering = False
+                                   Try
+                                       answer(dialog)
+                                   Catch ex As Exception
+                                       Failure = If(Failure, ex)
+                                   End Try
+                               End Sub)
         End If
     End Sub
 

@@ -106,8 +106,7 @@ Public Class Session
         End If
         If Answers.Count = 0 Then
             Unanswered = dialog.Text
-            dialog.DialogResult = DialogResult.Cancel
-            dialog.Hide()
+            dialog.Close()
         Else
             Dim answer = Answers.Dequeue()
             Answering = True

@@ -35,7 +35,6 @@ Public Class ConnectTests
         user.Choose("接続", Session.OK)
 
         Assert.Equal({"既に接続は解除されています。", "既に接続されています。"}, user.Messages)
-        user.Choose("切断")
     End Sub
 
     <Fact>

@@ -6,7 +6,6 @@
  * an entry named "S:\" in the working folder that links to that folder, which
  * is where the program's Directory.Exists("S:\") looks under Mono.
  */
-#include <errno.h>
 #include <stdio.h>
 #include <string.h>
 #include <strings.h>
@@ -70,9 +69,7 @@ int WNetAddConnection2A(NETRESOURCEA *resource, const char *password, const char
     entry_name(resource->lpLocalName, entry, sizeof entry);
     if (lstat(entry, &st) == 0)
         return ERROR_ALREADY_ASSIGNED;
-    if (symlink(folder, entry) != 0)
-        return errno == EEXIST ? ERROR_ALREADY_ASSIGNED : ERROR_BAD_NET_NAME;
-    return 0;
+    return symlink(folder, entry) == 0 ? 0 : ERROR_BAD_NET_NAME;
 }
 
 int WNetCancelConnection2A(const char *name, long long flags, long long force)

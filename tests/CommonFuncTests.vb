@@ -1,11 +1,16 @@
 Public Class CommonFuncTests
+    ' yyyy/MM/dd, as SerialLimitGet gives it
+    Public Shared Function LastDayOfNextMonth() As String
+        Dim nextMonth = Date.Today.AddMonths(1)
+        Return New Date(nextMonth.Year, nextMonth.Month, Date.DaysInMonth(nextMonth.Year, nextMonth.Month)).ToString("yyyy/MM/dd")
+    End Function
+
     <Fact>
     Public Sub TrialSerialLastsToTheLastDayOfNextMonth()
         Dim serial = CommonFunc.SerialNoGet()
-        Dim nextMonth = Date.Today.AddMonths(1)
 
         Assert.True(CommonFunc.SerialNoCheck(serial))
-        Assert.Equal(New Date(nextMonth.Year, nextMonth.Month, Date.DaysInMonth(nextMonth.Year, nextMonth.Month)).ToString("yyyy/MM/dd"), CommonFunc.SerialLimitGet(serial))
+        Assert.Equal(LastDayOfNextMonth(), CommonFunc.SerialLimitGet(serial))
     End Sub
 
     <Fact>

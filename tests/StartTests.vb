@@ -7,9 +7,7 @@ Public Class StartTests
         Assert.Equal("S:\", c.Drive1)
         Assert.Equal("user", c.Login)
         Assert.Equal("password", c.Admin)
-        Dim nextMonth = Date.Today.AddMonths(1)
-        Dim lastDay = New Date(nextMonth.Year, nextMonth.Month, Date.DaysInMonth(nextMonth.Year, nextMonth.Month))
-        Assert.Equal(lastDay.ToString("yyyy/MM/dd"), CommonFunc.SerialLimitGet(c.Serial))
+        Assert.Equal(CommonFuncTests.LastDayOfNextMonth(), CommonFunc.SerialLimitGet(c.Serial))
         Assert.Equal("接続されていません", user.Status)
         Assert.True(user.MenuItem("ライセンス入力").Available)
     End Sub

@@ -110,7 +110,7 @@ Public Class TELVOLIX
     Declare Function WNetCancelConnection2 Lib "mpr.dll" _
         Alias "WNetCancelConnection2A" _
         (ByVal lpName As String, _
-        ByVal dwFlags As Long, ByVal fForce As Long) As Integer
+        ByVal dwFlags As Integer, ByVal fForce As Integer) As Integer
 
 #Region "フォーム系"
     ' ***** フォームロード

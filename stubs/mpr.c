@@ -72,7 +72,7 @@ int WNetAddConnection2A(NETRESOURCEA *resource, const char *password, const char
     return symlink(folder, entry) == 0 ? 0 : ERROR_BAD_NET_NAME;
 }
 
-int WNetCancelConnection2A(const char *name, long long flags, long long force)
+int WNetCancelConnection2A(const char *name, int flags, int force)
 {
     char entry[260];
     struct stat st;

@@ -102,8 +102,8 @@ Public Class TELVOLIX
     ' WNetAddConnection2 API宣言
     Declare Function WNetAddConnection2 Lib "mpr.dll" _
         Alias "WNetAddConnection2A" (ByRef netResource As NETRESOURCE, _
-        <MarshalAs(UnmanagedType.VBByRefStr)> ByRef password As String, _
-        <MarshalAs(UnmanagedType.VBByRefStr)> ByRef Username As String, _
+        <MarshalAs(UnmanagedType.LPStr)> ByVal password As String, _
+        <MarshalAs(UnmanagedType.LPStr)> ByVal Username As String, _
         ByVal Flag As Integer) As Integer
 
     ' WNetCancelConnection2 API宣言
@@ -717,6 +717,9 @@ Public Class TELVOLIX
             nwShare.dwUsage = 0
             nwShare.Comment = Nothing
             nwShare.Provider = Nothing
+            ' 空欄は Nothing で渡し、現在の資格情報で接続
+            If username = String.Empty Then username = Nothing
+            If password = String.Empty Then password = Nothing
             Dim errCode As Integer = WNetAddConnection2(nwShare, password, username, 0)
             If errCode <> 0 Then
                 Dim errMessage As Object = New System.ComponentModel.Win32Exception(errCode).Message

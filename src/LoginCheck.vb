@@ -34,8 +34,11 @@ Public Class LoginCheck
             Dim setting As TELVOLIX.ConnectClass
             Serializer = New System.Xml.Serialization.XmlSerializer(GetType(TELVOLIX.ConnectClass))
             FileStream = New System.IO.FileStream(XmlFilePass, System.IO.FileMode.Open)
-            setting = CType(Serializer.Deserialize(FileStream), TELVOLIX.ConnectClass)
-            FileStream.Close()
+            Try
+                setting = CType(Serializer.Deserialize(FileStream), TELVOLIX.ConnectClass)
+            Finally
+                FileStream.Close()
+            End Try
             LoginPass = setting.Login.ToString
             AdminPass = setting.Admin.ToString
         End If

@@ -32,7 +32,7 @@ Public Class Setting
     Private Sub Setting_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '　設定ファイル読込み
         Dim strDrive As String
-        Dim stmLogfile As FileStream
+        Dim stmLogfile As FileStream = Nothing
         Dim Counter As Integer
         Dim i As Integer
         Dim xmlLogin As XmlSerializer
@@ -362,6 +362,7 @@ Public Class Setting
             End If
 
         Catch ex As Exception
+            If stmLogfile IsNot Nothing Then stmLogfile.Close()
             MessageBox.Show(ex.Message, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub

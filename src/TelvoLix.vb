@@ -165,9 +165,10 @@ Public Class TELVOLIX
 
             '  XMLファイル読込み
             Dim serializer As New XmlSerializer(GetType(ConnectClass))    ' XMLシリアライザーをインスタンス化
-            Dim stream As New FileStream(XmlFilePass, FileMode.Open)      ' 読み込みファイルストリームをインスタンス化
-            Dim cConnect As ConnectClass = DirectCast(serializer.Deserialize(stream), ConnectClass)   ' デシリアライズ実行とプロパティ取得
-            stream.Close()                                                ' ストリームクローズ
+            Dim cConnect As ConnectClass
+            Using stream As New FileStream(XmlFilePass, FileMode.Open)    ' 読み込みファイルストリームをインスタンス化
+                cConnect = DirectCast(serializer.Deserialize(stream), ConnectClass)   ' デシリアライズ実行とプロパティ取得
+            End Using                                                     ' ストリームクローズ
 
             ' 変数に格納
             Pb_Name1 = cConnect.Name1.ToString          ' ドライブ
@@ -402,9 +403,10 @@ Public Class TELVOLIX
 
             ' XMLファイル読込み
             Dim serializer As New XmlSerializer(GetType(ConnectClass))    ' XMLシリアライザーをインスタンス化
-            Dim stream As New FileStream(XmlFilePass, FileMode.Open)      ' 読み込みファイルストリームをインスタンス化
-            Dim cConnect As ConnectClass = DirectCast(serializer.Deserialize(stream), ConnectClass)   ' デシリアライズ実行とプロパティ取得
-            stream.Close()                                                ' ストリームクローズ
+            Dim cConnect As ConnectClass
+            Using stream As New FileStream(XmlFilePass, FileMode.Open)    ' 読み込みファイルストリームをインスタンス化
+                cConnect = DirectCast(serializer.Deserialize(stream), ConnectClass)   ' デシリアライズ実行とプロパティ取得
+            End Using                                                     ' ストリームクローズ
 
             ' 変数に格納
             Pb_Name1 = cConnect.Name1.ToString          ' ドライブ
@@ -473,9 +475,10 @@ Public Class TELVOLIX
 
             ' XMLファイル読込み
             Dim serializer As New XmlSerializer(GetType(ConnectClass))    ' XMLシリアライザーをインスタンス化
-            Dim stream As New FileStream(XmlFilePass, FileMode.Open)      ' 読み込みファイルストリームをインスタンス化
-            Dim cConnect As ConnectClass = DirectCast(serializer.Deserialize(stream), ConnectClass)   ' デシリアライズ実行とプロパティ取得
-            stream.Close()                                                ' ストリームクローズ
+            Dim cConnect As ConnectClass
+            Using stream As New FileStream(XmlFilePass, FileMode.Open)    ' 読み込みファイルストリームをインスタンス化
+                cConnect = DirectCast(serializer.Deserialize(stream), ConnectClass)   ' デシリアライズ実行とプロパティ取得
+            End Using                                                     ' ストリームクローズ
 
             ' 変数に格納
             Pb_Name1 = cConnect.Name1.ToString          ' ドライブ

@@ -32,20 +32,20 @@ Public Class Setting
     Private Sub Setting_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '　設定ファイル読込み
         Dim strDrive As String
-        Dim stmLogfile As FileStream = Nothing
+        Dim stmConnect As FileStream = Nothing
         Dim Counter As Integer
         Dim i As Integer
-        Dim xmlLogin As XmlSerializer
+        Dim xmlConnect As XmlSerializer
         Try
-            Dim strLODRIVEs As String() = Directory.GetLogicalDrives '接続中のドライブを取得する
-            Dim arrLODRIVEs As New ArrayList
+            Dim strLogicalDrives As String() = Directory.GetLogicalDrives '接続中のドライブを取得する
+            Dim arrLogicalDrives As New ArrayList
 
 
-            arrLODRIVEs.Add("")
+            arrLogicalDrives.Add("")
 
             '接続中のドライブを配列に追加する
-            For Each strLODRIVE As String In strLODRIVEs
-                arrLODRIVEs.Add(strLODRIVE)
+            For Each strLogicalDrive As String In strLogicalDrives
+                arrLogicalDrives.Add(strLogicalDrive)
             Next
 
 
@@ -57,10 +57,10 @@ Public Class Setting
                 '処理位置を終了に移動する
             End If
 
-            xmlLogin = New XmlSerializer(GetType(ConnectClass))
-            stmLogfile = New FileStream(Me.XmlPath, FileMode.Open)
-            Dim cc As ConnectClass = CType(xmlLogin.Deserialize(stmLogfile), ConnectClass)
-            stmLogfile.Close()
+            xmlConnect = New XmlSerializer(GetType(ConnectClass))
+            stmConnect = New FileStream(Me.XmlPath, FileMode.Open)
+            Dim cc As ConnectClass = CType(xmlConnect.Deserialize(stmConnect), ConnectClass)
+            stmConnect.Close()
 
             txtPath1.Text = cc.Path1.ToString()
             txtPath2.Text = cc.Path2.ToString()
@@ -72,7 +72,7 @@ Public Class Setting
             Counter = 0
             For i = 4 To 26
                 strDrive = number2alphabet(i) & ":\"
-                If arrLODRIVEs.Contains(strDrive) = True Then
+                If arrLogicalDrives.Contains(strDrive) = True Then
 
                     If cc.Drive1.ToString() = strDrive _
                         Or cc.Drive2.ToString() = strDrive _
@@ -97,7 +97,7 @@ Public Class Setting
             strDrive = ""
             For i = 4 To 26
                 strDrive = number2alphabet(i) & ":\"
-                If arrLODRIVEs.Contains(strDrive) = True Then
+                If arrLogicalDrives.Contains(strDrive) = True Then
 
                     If cc.Drive1.ToString() = strDrive _
                         Or cc.Drive2.ToString() = strDrive _
@@ -122,7 +122,7 @@ Public Class Setting
             strDrive = ""
             For i = 4 To 26
                 strDrive = number2alphabet(i) & ":\"
-                If arrLODRIVEs.Contains(strDrive) = True Then
+                If arrLogicalDrives.Contains(strDrive) = True Then
 
                     If cc.Drive1.ToString() = strDrive _
                         Or cc.Drive2.ToString() = strDrive _
@@ -147,7 +147,7 @@ Public Class Setting
             strDrive = ""
             For i = 4 To 26
                 strDrive = number2alphabet(i) & ":\"
-                If arrLODRIVEs.Contains(strDrive) = True Then
+                If arrLogicalDrives.Contains(strDrive) = True Then
 
                     If cc.Drive1.ToString() = strDrive _
                         Or cc.Drive2.ToString() = strDrive _
@@ -172,7 +172,7 @@ Public Class Setting
             strDrive = ""
             For i = 4 To 26
                 strDrive = number2alphabet(i) & ":\"
-                If arrLODRIVEs.Contains(strDrive) = True Then
+                If arrLogicalDrives.Contains(strDrive) = True Then
 
                     If cc.Drive1.ToString() = strDrive _
                         Or cc.Drive2.ToString() = strDrive _
@@ -362,7 +362,7 @@ Public Class Setting
             End If
 
         Catch ex As Exception
-            If stmLogfile IsNot Nothing Then stmLogfile.Close()
+            If stmConnect IsNot Nothing Then stmConnect.Close()
             MessageBox.Show(ex.Message, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -375,47 +375,47 @@ Public Class Setting
                        "　設定時に接続確認は行っておりませんので、" & vbCrLf & _
                        "　接続時にエラーになる場合があります。")
             End If
-            Dim objLogin As New ConnectClass()
+            Dim objConnect As New ConnectClass()
 
-            objLogin.Name1 = txtName1.Text
-            objLogin.Drive1 = cmbDrive1.Text
-            objLogin.Path1 = txtPath1.Text()
-            objLogin.User1 = txtUser1.Text()
-            objLogin.Pass1 = txtPass1.Text()
-            objLogin.Name2 = txtName2.Text
-            objLogin.Drive2 = cmbDrive2.Text
-            objLogin.Path2 = txtPath2.Text()
-            objLogin.User2 = txtUser2.Text()
-            objLogin.Pass2 = txtPass2.Text()
-            objLogin.Name3 = txtName3.Text
-            objLogin.Drive3 = cmbDrive3.Text
-            objLogin.Path3 = txtPath3.Text()
-            objLogin.User3 = txtUser3.Text()
-            objLogin.Pass3 = txtPass3.Text()
-            objLogin.Name4 = txtName4.Text
-            objLogin.Drive4 = cmbDrive4.Text
-            objLogin.Path4 = txtPath4.Text()
-            objLogin.User4 = txtUser4.Text()
-            objLogin.Pass4 = txtPass4.Text()
-            objLogin.Name5 = txtName5.Text
-            objLogin.Drive5 = cmbDrive5.Text
-            objLogin.Path5 = txtPath5.Text()
-            objLogin.User5 = txtUser5.Text()
-            objLogin.Pass5 = txtPass5.Text()
+            objConnect.Name1 = txtName1.Text
+            objConnect.Drive1 = cmbDrive1.Text
+            objConnect.Path1 = txtPath1.Text()
+            objConnect.User1 = txtUser1.Text()
+            objConnect.Pass1 = txtPass1.Text()
+            objConnect.Name2 = txtName2.Text
+            objConnect.Drive2 = cmbDrive2.Text
+            objConnect.Path2 = txtPath2.Text()
+            objConnect.User2 = txtUser2.Text()
+            objConnect.Pass2 = txtPass2.Text()
+            objConnect.Name3 = txtName3.Text
+            objConnect.Drive3 = cmbDrive3.Text
+            objConnect.Path3 = txtPath3.Text()
+            objConnect.User3 = txtUser3.Text()
+            objConnect.Pass3 = txtPass3.Text()
+            objConnect.Name4 = txtName4.Text
+            objConnect.Drive4 = cmbDrive4.Text
+            objConnect.Path4 = txtPath4.Text()
+            objConnect.User4 = txtUser4.Text()
+            objConnect.Pass4 = txtPass4.Text()
+            objConnect.Name5 = txtName5.Text
+            objConnect.Drive5 = cmbDrive5.Text
+            objConnect.Path5 = txtPath5.Text()
+            objConnect.User5 = txtUser5.Text()
+            objConnect.Pass5 = txtPass5.Text()
 
             If Me.SetMode = "2" Then
                 Me.AdminPass = txtAdmin.Text
             Else
                 Me.LoginPass = txtAdmin.Text
             End If
-            objLogin.Login = Me.LoginPass
-            objLogin.Admin = Me.AdminPass
-            objLogin.Serial = Me.SerialNo
+            objConnect.Login = Me.LoginPass
+            objConnect.Admin = Me.AdminPass
+            objConnect.Serial = Me.SerialNo
 
-            Dim xmlLogin As New XmlSerializer(GetType(ConnectClass))
-            Dim stmLogfile As New FileStream(Me.XmlPath, FileMode.Create)
-            xmlLogin.Serialize(stmLogfile, objLogin)
-            stmLogfile.Close()
+            Dim xmlConnect As New XmlSerializer(GetType(ConnectClass))
+            Dim stmConnect As New FileStream(Me.XmlPath, FileMode.Create)
+            xmlConnect.Serialize(stmConnect, objConnect)
+            stmConnect.Close()
 
             If Me.SetMode = "2" Then
                 MsgBox("設定ファイルを更新しました！")

@@ -259,39 +259,24 @@ Public Class TELVOLIX
             End If
 
             ' ドライブ接続
-            Dim ret1 As Integer
             If Pb_Drive1 <> String.Empty Then
-                ret1 = ConnectDrive(Pb_Path1, Pb_Drive1.Replace("\", ""), Pb_User1, Pb_Pass1)
-            End If
-            If ret1 <> 0 Then
+                ConnectDrive(Pb_Path1, Pb_Drive1.Replace("\", ""), Pb_User1, Pb_Pass1)
             End If
 
-            Dim ret2 As Integer
             If Pb_Drive2 <> String.Empty Then
-                ret2 = ConnectDrive(Pb_Path2, Pb_Drive2.Replace("\", ""), Pb_User2, Pb_Pass2)
-            End If
-            If ret2 <> 0 Then
+                ConnectDrive(Pb_Path2, Pb_Drive2.Replace("\", ""), Pb_User2, Pb_Pass2)
             End If
 
-            Dim ret3 As Integer
             If Pb_Drive3 <> String.Empty Then
-                ret3 = ConnectDrive(Pb_Path3, Pb_Drive3.Replace("\", ""), Pb_User3, Pb_Pass3)
-            End If
-            If ret3 <> 0 Then
+                ConnectDrive(Pb_Path3, Pb_Drive3.Replace("\", ""), Pb_User3, Pb_Pass3)
             End If
 
-            Dim ret4 As Integer
             If Pb_Drive4 <> String.Empty Then
-                ret4 = ConnectDrive(Pb_Path4, Pb_Drive4.Replace("\", ""), Pb_User4, Pb_Pass4)
-            End If
-            If ret4 <> 0 Then
+                ConnectDrive(Pb_Path4, Pb_Drive4.Replace("\", ""), Pb_User4, Pb_Pass4)
             End If
 
-            Dim ret5 As Integer
             If Pb_Drive5 <> String.Empty Then
-                ret5 = ConnectDrive(Pb_Path5, Pb_Drive5.Replace("\", ""), Pb_User5, Pb_Pass5)
-            End If
-            If ret5 <> 0 Then
+                ConnectDrive(Pb_Path5, Pb_Drive5.Replace("\", ""), Pb_User5, Pb_Pass5)
             End If
 
             ' 接続チェック
@@ -316,39 +301,24 @@ Public Class TELVOLIX
 
         Try
             ' ドライブ切断
-            Dim ret1 As Integer
             If Pb_Drive1 <> String.Empty Then
-                ret1 = DisconnectDrive(Pb_Drive1.Replace("\", ""))
-            End If
-            If ret1 <> 0 Then
+                DisconnectDrive(Pb_Drive1.Replace("\", ""))
             End If
 
-            Dim ret2 As Integer
             If Pb_Drive2 <> String.Empty Then
-                ret2 = DisconnectDrive(Pb_Drive2.Replace("\", ""))
-            End If
-            If ret2 <> 0 Then
+                DisconnectDrive(Pb_Drive2.Replace("\", ""))
             End If
 
-            Dim ret3 As Integer
             If Pb_Drive3 <> String.Empty Then
-                ret3 = DisconnectDrive(Pb_Drive3.Replace("\", ""))
-            End If
-            If ret3 <> 0 Then
+                DisconnectDrive(Pb_Drive3.Replace("\", ""))
             End If
 
-            Dim ret4 As Integer
             If Pb_Drive4 <> String.Empty Then
-                ret4 = DisconnectDrive(Pb_Drive4.Replace("\", ""))
-            End If
-            If ret4 <> 0 Then
+                DisconnectDrive(Pb_Drive4.Replace("\", ""))
             End If
 
-            Dim ret5 As Integer
             If Pb_Drive5 <> String.Empty Then
-                ret5 = DisconnectDrive(Pb_Drive5.Replace("\", ""))
-            End If
-            If ret5 <> 0 Then
+                DisconnectDrive(Pb_Drive5.Replace("\", ""))
             End If
 
             ' 接続チェック

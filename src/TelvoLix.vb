@@ -684,7 +684,7 @@ Public Class TELVOLIX
             Dim nwShare As New NETRESOURCE
             nwShare.dwScope = 2
             nwShare.dwType = 1
-            nwShare.dwDisplayType = 3
+            nwShare.dwDisplayType = RESOURCEDISPLAYTYPE_SHARE
             nwShare.RemoteName = RemoteName
             nwShare.LocalName = LocalName
             nwShare.dwUsage = 0
@@ -695,7 +695,7 @@ Public Class TELVOLIX
             If password = String.Empty Then password = Nothing
             Dim errCode As Integer = WNetAddConnection2(nwShare, password, username, 0)
             If errCode <> 0 Then
-                Dim errMessage As Object = New System.ComponentModel.Win32Exception(errCode).Message
+                Dim errMessage As String = New System.ComponentModel.Win32Exception(errCode).Message
                 Dim msg As String = LocalName & " が、ネットワークドライブ接続できませんでした。" & vbCrLf & vbCrLf _
                 & "エラーメッセージ: " & vbCrLf & "(Error " & errCode & ") " & errMessage
                 Throw New ApplicationException(msg)
@@ -717,9 +717,9 @@ Public Class TELVOLIX
     Public Function DisconnectDrive(ByVal targetName As String) As Integer
 
         Try
-            Dim errCode As Integer = WNetCancelConnection2(targetName, RESOURCE_CONNECTED, True)
+            Dim errCode As Integer = WNetCancelConnection2(targetName, CONNECT_UPDATE_PROFILE, True)
             If errCode <> 0 And errCode <> 2250 Then            ' 0以外で2250でない
-                Dim errMessage As Object = New System.ComponentModel.Win32Exception(errCode).Message
+                Dim errMessage As String = New System.ComponentModel.Win32Exception(errCode).Message
                 Dim msg As String = targetName & " が、ネットワークドライブ切断できませんでした。" & vbCrLf & vbCrLf _
                     & "エラーメッセージ: " & vbCrLf & "(Error " & errCode & ") " & errMessage
                 Throw New ApplicationException(msg)
